@@ -117,9 +117,10 @@ ErrHandler:
 
         On Error GoTo ErrHandler
 
+        LoadDefaults()
         ConfigurePositivePay(HIDECONFIGURE)
         m_bSetup = False
-        LoadDefaults()
+        lblBank.Text = My.Resources.Bank & m_strBank
         txtSourceFile.Text = m_strSourceFile
         txtDestinationFile.Text = m_strDestinationFile
         txtSourceFile.Select()
@@ -234,7 +235,7 @@ ErrHandler:
                 cdlOpenSave.FileName = cdlOpenOpen.FileName
             Else
                 cdlOpenOpen.FileName = ""
-                txtDestinationFile.Text = 8
+                txtDestinationFile.Text = m_strDestinationFile
             End If
 
         Else
@@ -344,7 +345,7 @@ ErrHandler:
         If m_shlFolder.ShowDialog() = DialogResult.OK Then
             m_strSourceFolder = m_shlFolder.SelectedPath
             txtSourceFolder.Text = m_strSourceFolder
-            lblSourceFolder.Text = My.Resources.FolderString2 & m_strSourceFolder
+            lblSourceFolder.Text = My.Resources.FolderString3 & m_strSourceFolder
         Else
             txtSourceFolder.Text = m_strSourceFolder
             lblSourceFolder.Text = My.Resources.FolderString3 & m_strSourceFolder
@@ -687,10 +688,11 @@ ErrHandler:
 
         ValidateConvertDefaults = False
 
-        ' When the bank takes an extra parameter, m_strComboValue must also be non-empty.
+        ' When the bank takes an extra parameter, the value chosen from the list or typed must also
+        ' be non-empty.
         If m_bOther Then
 
-            If Len(m_strComboValue) > 0 Then
+            If Len(m_strComboValue) > 0 Or Len(m_strTextValue) > 0 Then
                 If _
                     Dir(m_strSourceFolder & "\" & m_strSourceFile) <> "" And _
                     m_strDestinationFile <> "" And _

@@ -72,7 +72,7 @@ Module modPositivePay
     Public m_strOtherLabel As String
     Public m_strComboValue As String
     Public m_strOtherValue As String
-    Public m_strTextValue As String
+    Public m_strTextValue As String = ""
 
     ' Banks recordsets
     Public m_rstBanks As ADODB.Recordset
@@ -328,12 +328,12 @@ Module modPositivePay
                     ' A line with no second tab makes the length negative, and Mid then raises an
                     ' error that ends the run.
                     intLastPosition = InStr(intCurrentPosition, strText, ChrW(9), 0) - 1 ' Tab delamited
-                    m_strAccountNumber = Trim(Mid(strText, intCurrentPosition, intLastPosition - intCurrentPosition))
+                    m_strAccountNumber = Trim(Mid(strText, intCurrentPosition, intLastPosition - intCurrentPosition + 1))
                 Else
                     If InStr(1, strText, "Bank:", 0) > 0 Then
                         intCurrentPosition = InStr(1, strText, ChrW(9), 0) + 1 ' Tab delimited
                         intLastPosition = InStr(intCurrentPosition, strText, ChrW(9), 0) - 1 ' Tab delamited
-                        m_strRoutingNumber = Trim(Mid(strText, intCurrentPosition, intLastPosition - intCurrentPosition))
+                        m_strRoutingNumber = Trim(Mid(strText, intCurrentPosition, intLastPosition - intCurrentPosition + 1))
                         m_strRoutingNumber = Replace(m_strRoutingNumber, "-", "")
                     Else
                         If InStr(1, strText, "Company:", 0) > 0 Then
@@ -959,6 +959,7 @@ WriteTrailerErr:
                             If m_intBankID = 1 Or m_intBankID = 11 Or m_intBankID = 170 Then
                                 ' Display as: 'Checking Account: 1234567890'
                                 m_strOtherLabel = m_rstBanks.Fields("BankOtherLabel").Value & " " & .Fields("BankOtherComboValue").Value & ""
+                                m_strComboValue = .Fields("BankOtherComboValue").Value & ""
                             End If
 
 
