@@ -248,7 +248,7 @@ ErrHandler:
             s = cdlOpenOpen.FileName
             ' A file inside the destination folder is stored by name alone, so "C:\Out\pp.txt"
             ' with folder "C:\Out" becomes "pp.txt". A file elsewhere keeps its full path.
-            m_strDestinationFile = Replace(s, m_strDestinationFolder & "\", "")
+            m_strDestinationFile = Replace(s, m_strDestinationFolder & Path.DirectorySeparatorChar, "")
             txtDestinationFile.Text = m_strDestinationFile
 
         End If
@@ -322,7 +322,7 @@ ErrHandler:
 
             s = cdlOpenOpen.FileName
             ' The folder prefix is removed in the same way as for the destination file.
-            m_strSourceFile = Replace(s, m_strSourceFolder & "\", "")
+            m_strSourceFile = Replace(s, m_strSourceFolder & Path.DirectorySeparatorChar, "")
             txtSourceFile.Text = m_strSourceFile
 
         End If

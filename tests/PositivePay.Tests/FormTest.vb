@@ -95,6 +95,15 @@ Public MustInherit Class FormTest
         Next
     End Sub
 
+    ''' <summary>Raises a control's event as the host does on a key, click or mouse move.</summary>
+    Protected Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
+        Dim type As Type = target.GetType()
+        Do While type.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly) Is Nothing
+            type = type.BaseType
+        Loop
+        type.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly).Invoke(target, {e})
+    End Sub
+
     ''' <summary>A private field of one of the host's dialogs.</summary>
     Protected Shared Function Field(ByVal owner As Object, ByVal name As String) As Object
         Dim type As Type = owner.GetType()

@@ -7,13 +7,17 @@ Public Class SetupTests
 
     <Fact>
     Public Sub OkSavesTheDefaultsAndARestartShowsThem()
-        SetUp("Sample Location Bank", "12345", "1001" & vbTab)
+        Dim f As PositivePay.frmMain = SetUp("Sample Location Bank", "12345", "1001" & vbTab)
+        Assert.Equal("Type the 5-digit location code under Other.", f.lblBankNote.Text)
+
         Restart()
-        Dim f As PositivePay.frmMain = MainForm()
+        f = MainForm()
 
         Assert.Equal("Source Folder : " & Folder, f.lblSourceFolder.Text)
         Assert.Equal("Destination Folder : " & Folder, f.lblDestinationFolder.Text)
         Assert.Equal("Bank : Sample Location Bank", f.lblBank.Text)
+        Assert.True(f.lblBankNote.Visible)
+        Assert.Equal("Type the 5-digit location code under Other.", f.lblBankNote.Text)
         Assert.Equal("Location : 12345", f.lblOther.Text)
         Assert.Equal("register.txt", f.txtSourceFile.Text)
         Assert.Equal("out.txt", f.txtDestinationFile.Text)
@@ -23,19 +27,35 @@ Public Class SetupTests
     End Sub
 
     <Fact>
+    Public Sub ParameterChosenFromTheListIsKeptOverARestart()
+        SetUp("Sample Fixed Bank", "Payroll", "1001" & vbTab)
+        Assert.Equal("2222", PositivePay.modPositivePay.m_strOtherValue)
+
+        Restart()
+        Dim f As PositivePay.frmMain = MainForm()
+
+        Assert.Equal("Account : Payroll", f.lblOther.Text)
+        Assert.True(f.cmdConvert.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub CancelPutsTheSavedValuesBack()
         Dim f As PositivePay.frmMain = SetUp("Sample Comma Bank", "", "1001" & vbTab)
         Directory.CreateDirectory(Path.Combine(Folder, "other"))
         f.mnuSetup.PerformClick()
         f.txtSourceFolder.Text = Path.Combine(Folder, "other")
         f.cboBank.Text = "Sample Tab Bank"
+
         f.cmdConfigureCancel.PerformClick()
 
-        Console.WriteLine(f.lblSourceFolder.Text & "|" & f.lblBank.Text & "|" & PositivePay.modPositivePay.m_strSourceFolder & "|" & PositivePay.modPositivePay.m_strBank & "|" & f.txtSourceFolder.Visible)
+        Assert.Equal("Source Folder : " & Folder, f.lblSourceFolder.Text)
+        Assert.Equal("Bank : Sample Comma Bank", f.lblBank.Text)
+        Assert.Equal(2, PositivePay.modPositivePay.m_intBankID)
+        Assert.False(f.txtSourceFolder.Visible)
     End Sub
 
     <Fact>
-    Public Sub FolderButtonsPickAFolder()
+    Public Sub FolderButtonShowsThePickedFolder()
         Dim f As PositivePay.frmMain = MainForm()
         Directory.CreateDirectory(Path.Combine(Folder, "other"))
         f.txtSourceFolder.Text = Folder
@@ -43,8 +63,32 @@ Public Class SetupTests
                            CType(dialog, FolderBrowserDialog).SelectedPath = Path.Combine(Folder, "other")
                            CType(Field(dialog, "okButton"), Button).PerformClick()
                        End Sub
+
         f.cmdSourceFolder.PerformClick()
-        Console.WriteLine(f.lblSourceFolder.Text & "|" & f.txtSourceFolder.Text)
+
+        Assert.Equal(Path.Combine(Folder, "other"), f.txtSourceFolder.Text)
+        Assert.Equal("Source Folder : " & Path.Combine(Folder, "other"), f.lblSourceFolder.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ANonNumberParameterAndAnEmptyBankAreRefused()
+        Dim f As PositivePay.frmMain = SetUp("Sample Location Bank", "12345", "1001" & vbTab)
+        f.mnuSetup.PerformClick()
+
+        f.txtOther.Text = "12a"
+        Assert.Equal("Sorry, only numbers are allowed.", Assert.Single(Messages))
+        Assert.Equal("12345", PositivePay.modPositivePay.m_strTextValue)
+
+        f.cboBank.Text = ""
+        Assert.Equal("You must select a bank", Messages(1))
+        Assert.False(f.cmdConfigureOK.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub TypingInTheBankListIsBlocked()
+        Dim e As New KeyPressEventArgs("x"c)
+        Raise(MainForm().cboBank, "OnKeyPress", e)
+        Assert.Equal(ChrW(27), e.KeyChar)
     End Sub
 
 End Class
