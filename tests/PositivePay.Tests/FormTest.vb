@@ -26,6 +26,8 @@ Public MustInherit Class FormTest
     End Property
 
     Protected Sub New()
+        ' The registers in the tests carry US dates and amounts.
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
         Directory.CreateDirectory(Folder)
         File.Delete(Path.Combine(ProgramFolder, "Defaults"))
         Restart()

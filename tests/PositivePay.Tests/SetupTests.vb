@@ -8,7 +8,7 @@ Public Class SetupTests
     <Fact>
     Public Sub OkSavesTheDefaultsAndARestartShowsThem()
         Dim f As PositivePay.frmMain = SetUp("Sample Location Bank", "12345", "1001" & vbTab)
-        Assert.Equal("Type the 5-digit location code under Other.", f.lblBankNote.Text)
+        Assert.Equal("Type the 5-digit location code.", f.lblBankNote.Text)
 
         Restart()
         f = MainForm()
@@ -17,7 +17,7 @@ Public Class SetupTests
         Assert.Equal("Destination Folder : " & Folder, f.lblDestinationFolder.Text)
         Assert.Equal("Bank : Sample Location Bank", f.lblBank.Text)
         Assert.True(f.lblBankNote.Visible)
-        Assert.Equal("Type the 5-digit location code under Other.", f.lblBankNote.Text)
+        Assert.Equal("Type the 5-digit location code.", f.lblBankNote.Text)
         Assert.Equal("Location : 12345", f.lblOther.Text)
         Assert.Equal("register.txt", f.txtSourceFile.Text)
         Assert.Equal("out.txt", f.txtDestinationFile.Text)
