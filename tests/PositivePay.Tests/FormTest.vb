@@ -56,8 +56,8 @@ Public MustInherit Class FormTest
     End Function
 
     ''' <summary>
-    ''' Writes the check register, chooses the folders and the bank in Setup and clicks OK, then
-    ''' names the source and destination files, as a user would.
+    ''' Writes the check register, then in Setup chooses the folders, the bank and its parameter,
+    ''' names the source and destination files and clicks OK, as a user would.
     ''' </summary>
     Friend Function SetUp(ByVal bank As String, ByVal other As String, ByVal ParamArray register() As String) As PositivePay.frmMain
         File.WriteAllText(Path.Combine(Folder, "register.txt"), String.Join(vbCrLf, register) & vbCrLf)
@@ -99,11 +99,7 @@ Public MustInherit Class FormTest
 
     ''' <summary>Raises a control's event as the host does on a key, click or mouse move.</summary>
     Protected Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
-        Dim type As Type = target.GetType()
-        Do While type.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly) Is Nothing
-            type = type.BaseType
-        Loop
-        type.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly).Invoke(target, {e})
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
     End Sub
 
     ''' <summary>A private field of one of the host's dialogs.</summary>
