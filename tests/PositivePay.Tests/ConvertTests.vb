@@ -15,26 +15,24 @@ Public Class ConvertTests
     Private Shared Function Column(ByVal input As Integer, ByVal type As String, ByVal size As Integer, ByVal mask As String,
                                    Optional ByVal noDecimals As Boolean = False, Optional ByVal noCommas As Boolean = False,
                                    Optional ByVal row As Integer = 1) As Object()
-        Return {input, type, size, mask, noDecimals, noCommas, row}
+        Return {input, type, size, mask, noDecimals, noCommas, row, False}
     End Function
 
     ''' <summary>A layout that the test builds in place of the bank's rows.</summary>
     Private Shared Function Layout(ByVal ParamArray columns As Object()()) As ADODB.Recordset
         Dim rst As New ADODB.Recordset
-        Dim names() As String = {"ColumnInput", "ColumnType", "ColumnSize", "ColumnMask", "ColumnNoDecimals", "ColumnNoCommas", "HdrRowNum"}
+        Dim names() As String = {"ColumnInput", "ColumnType", "ColumnSize", "ColumnMask", "ColumnNoDecimals", "ColumnNoCommas", "HdrRowNum", "ColumnAddQuotes"}
         Dim types() As ADODB.DataTypeEnum = {ADODB.DataTypeEnum.adInteger, ADODB.DataTypeEnum.adVarChar, ADODB.DataTypeEnum.adInteger, ADODB.DataTypeEnum.adVarChar,
-                                             ADODB.DataTypeEnum.adBoolean, ADODB.DataTypeEnum.adBoolean, ADODB.DataTypeEnum.adInteger}
+                                             ADODB.DataTypeEnum.adBoolean, ADODB.DataTypeEnum.adBoolean, ADODB.DataTypeEnum.adInteger, ADODB.DataTypeEnum.adBoolean}
         For i As Integer = 0 To names.Length - 1
             rst.Fields.Append(names(i), types(i), 20)
         Next
-        rst.Fields.Append("ColumnAddQuotes", ADODB.DataTypeEnum.adBoolean)
         rst.Open()
         For Each values As Object() In columns
             rst.AddNew()
             For i As Integer = 0 To names.Length - 1
                 rst.Fields(names(i)).Value = values(i)
             Next
-            rst.Fields("ColumnAddQuotes").Value = False
         Next
         Return rst
     End Function
