@@ -121,6 +121,8 @@ ErrHandler:
         ConfigurePositivePay(HIDECONFIGURE)
         m_bSetup = False
         lblBank.Text = My.Resources.Bank & m_strBank
+        lblOther.Text = m_strOtherLabel
+        lblOther.Visible = m_bOther
         txtSourceFile.Text = m_strSourceFile
         txtDestinationFile.Text = m_strDestinationFile
         txtSourceFile.Select()

@@ -960,6 +960,11 @@ WriteTrailerErr:
                                 ' Display as: 'Checking Account: 1234567890'
                                 m_strOtherLabel = m_rstBanks.Fields("BankOtherLabel").Value & " " & .Fields("BankOtherComboValue").Value & ""
                                 m_strComboValue = .Fields("BankOtherComboValue").Value & ""
+                                ' The value written for the parameter is looked up as SetOther looks it up.
+                                If m_strComboValue <> "" Then
+                                    m_rstBanksOther.Filter = m_rstBanks.Fields("BankOtherFilter").Value & " ='" & Replace(m_strComboValue, "'", "''") & "'"
+                                    m_strOtherValue = CStr(m_rstBanksOther.Fields("BankOtherValue").Value)
+                                End If
                             End If
 
 

@@ -5,6 +5,8 @@ Imports Xunit
 Public Class SetupTests
     Inherits FormTest
 
+    Private Const Check As String = "1001" & vbTab & "12/01/2026" & vbTab & "Acme Supply" & vbTab & "123.45" & vbTab & "False" & vbTab & "CHK" & vbTab & vbTab
+
     <Fact>
     Public Sub OkSavesTheDefaultsAndARestartShowsThem()
         Dim f As PositivePay.frmMain = SetUp("Sample Location Bank", "12345", "1001" & vbTab)
@@ -28,7 +30,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub ParameterChosenFromTheListIsKeptOverARestart()
-        SetUp("Sample Fixed Bank", "Payroll", "1001" & vbTab)
+        SetUp("Sample Fixed Bank", "Payroll", Check)
         Assert.Equal("2222", PositivePay.modPositivePay.m_strOtherValue)
 
         Restart()
@@ -36,22 +38,34 @@ Public Class SetupTests
 
         Assert.Equal("Account : Payroll", f.lblOther.Text)
         Assert.True(f.cmdConvert.Enabled)
+        Assert.EndsWith("I2222", Convert(f)(1))
     End Sub
 
     <Fact>
     Public Sub CancelPutsTheSavedValuesBack()
-        Dim f As PositivePay.frmMain = SetUp("Sample Comma Bank", "", "1001" & vbTab)
+        Dim f As PositivePay.frmMain = SetUp("Sample Fixed Bank", "Payroll", Check)
         Directory.CreateDirectory(Path.Combine(Folder, "other"))
         f.mnuSetup.PerformClick()
         f.txtSourceFolder.Text = Path.Combine(Folder, "other")
-        f.cboBank.Text = "Sample Tab Bank"
+        f.cboBank.Text = "Sample Location Bank"
+        f.txtOther.Text = "12345"
 
         f.cmdConfigureCancel.PerformClick()
 
         Assert.Equal("Source Folder : " & Folder, f.lblSourceFolder.Text)
-        Assert.Equal("Bank : Sample Comma Bank", f.lblBank.Text)
-        Assert.Equal(2, PositivePay.modPositivePay.m_intBankID)
+        Assert.Equal("Bank : Sample Fixed Bank", f.lblBank.Text)
+        Assert.Equal(1, PositivePay.modPositivePay.m_intBankID)
         Assert.False(f.txtSourceFolder.Visible)
+        Assert.Equal("Account : Payroll", f.lblOther.Text)
+        Assert.EndsWith("I2222", Convert(f)(1))
+
+        ' A saved bank without a parameter hides the cancelled bank's parameter label.
+        SetUp("Sample Comma Bank", "", Check)
+        f.mnuSetup.PerformClick()
+        f.cboBank.Text = "Sample Location Bank"
+        f.txtOther.Text = "12345"
+        f.cmdConfigureCancel.PerformClick()
+        Assert.False(f.lblOther.Visible)
     End Sub
 
     <Fact>
