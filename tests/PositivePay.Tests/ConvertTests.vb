@@ -4,13 +4,6 @@ Imports Xunit
 Public Class ConvertTests
     Inherits FormTest
 
-    Private Shared ReadOnly Register() As String = {
-        "Company: Sample-Co" & vbTab,
-        "Account:" & vbTab & "123456789" & vbTab,
-        "Bank:" & vbTab & "021-000-021" & vbTab,
-        "1001" & vbTab & "12/01/2026" & vbTab & "Acme Supply" & vbTab & "123.45" & vbTab & "False" & vbTab & "CHK" & vbTab & vbTab,
-        "1002" & vbTab & "12/02/2026" & vbTab & "Beta, Services" & vbTab & "1,000.00" & vbTab & "True" & vbTab & "CHK" & vbTab & vbTab}
-
     ''' <summary>One row of a layout: the fields of a ppbd or ppbh row.</summary>
     Private Shared Function Column(ByVal input As Integer, ByVal type As String, ByVal size As Integer, ByVal mask As String,
                                    Optional ByVal noDecimals As Boolean = False, Optional ByVal noCommas As Boolean = False,

@@ -19,6 +19,14 @@ Public MustInherit Class FormTest
     Protected DialogAction As Action(Of Object)
     Private WithEvents m_timer As New Timer With {.Interval = 50}
 
+    ''' <summary>The README's example check register: two checks, the second void.</summary>
+    Protected Shared ReadOnly Register() As String = {
+        "Company: Sample-Co" & vbTab,
+        "Account:" & vbTab & "123456789" & vbTab,
+        "Bank:" & vbTab & "021-000-021" & vbTab,
+        "1001" & vbTab & "12/01/2026" & vbTab & "Acme Supply" & vbTab & "123.45" & vbTab & "False" & vbTab & "CHK" & vbTab & vbTab,
+        "1002" & vbTab & "12/02/2026" & vbTab & "Beta, Services" & vbTab & "1,000.00" & vbTab & "True" & vbTab & "CHK" & vbTab & vbTab}
+
     Protected Shared ReadOnly Property ProgramFolder As String
         Get
             Return PositivePay.My.MyProject.Application.Info.DirectoryPath

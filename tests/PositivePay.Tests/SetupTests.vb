@@ -5,8 +5,6 @@ Imports Xunit
 Public Class SetupTests
     Inherits FormTest
 
-    Private Const Check As String = "1001" & vbTab & "12/01/2026" & vbTab & "Acme Supply" & vbTab & "123.45" & vbTab & "False" & vbTab & "CHK" & vbTab & vbTab
-
     <Fact>
     Public Sub OkSavesTheDefaultsAndARestartShowsThem()
         Dim f As PositivePay.frmMain = SetUp("Sample Location Bank", "12345", "1001" & vbTab)
@@ -30,7 +28,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub ParameterChosenFromTheListIsKeptOverARestart()
-        SetUp("Sample Fixed Bank", "Payroll", Check)
+        SetUp("Sample Fixed Bank", "Payroll", Register)
         Assert.Equal("2222", PositivePay.modPositivePay.m_strOtherValue)
 
         Restart()
@@ -43,7 +41,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub CancelPutsTheSavedValuesBack()
-        Dim f As PositivePay.frmMain = SetUp("Sample Fixed Bank", "Payroll", Check)
+        Dim f As PositivePay.frmMain = SetUp("Sample Fixed Bank", "Payroll", Register)
         Directory.CreateDirectory(Path.Combine(Folder, "other"))
         f.mnuSetup.PerformClick()
         f.txtSourceFolder.Text = Path.Combine(Folder, "other")
@@ -60,7 +58,7 @@ Public Class SetupTests
         Assert.EndsWith("I2222", Convert(f)(1))
 
         ' A saved bank without a parameter hides the cancelled bank's parameter label.
-        SetUp("Sample Comma Bank", "", Check)
+        SetUp("Sample Comma Bank", "", Register)
         f.mnuSetup.PerformClick()
         f.cboBank.Text = "Sample Location Bank"
         f.txtOther.Text = "12345"
