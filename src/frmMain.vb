@@ -194,9 +194,9 @@ ErrHandler:
         cmdConvert.Visible = True
         cmdConvertCancel.Visible = False
 
-        ' After ReadCheckFile returns, m_bCancelConvert decides whether the status reads as
-        ' cancelled or as done.
-        If m_bCancelConvert = True Then
+        ' After ReadCheckFile returns, m_bCancelConvert, or m_bProcess cleared by an error, decides
+        ' whether the status reads as cancelled or as done.
+        If m_bCancelConvert = True Or Not m_bProcess Then
             sbPositivePay.Items.Item(0).Text = My.Resources.Convert3
         Else
             sbPositivePay.Items.Item(0).Text = My.Resources.Convert2

@@ -220,13 +220,14 @@ Module modPositivePay
             ' one, is checked for the Account, Bank and Company labels.
             If IsNumeric(Microsoft.VisualBasic.Left(strText, 1)) Then
                 ' Bank Detail Processing for level count = 1
-                Do While intCurrentPosition < intTextLen
+                Do While intCurrentPosition <= intTextLen
 
                     ' The field length is the distance from the field start to the next tab. For
                     ' "1001" followed by a tab, the tab is at 5, giving a length of 4, and the
-                    ' next field starts at 6.
-                    intStringLength = InStr(intCurrentPosition, strText, ChrW(9)) - intLastPosition
-                    intCurrentPosition = InStr(intCurrentPosition, strText, ChrW(9)) + 1 'chrW(009) Is a Tab
+                    ' next field starts at 6. A last field with no tab after it runs to the end of
+                    ' the line.
+                    intStringLength = InStr(intCurrentPosition, strText & ChrW(9), ChrW(9)) - intLastPosition
+                    intCurrentPosition = InStr(intCurrentPosition, strText & ChrW(9), ChrW(9)) + 1 'chrW(009) Is a Tab
                     intTabCount = intTabCount + 1
 
                     ' Field n is the text before the nth tab. Field 7 and any field after 8 are
@@ -285,10 +286,6 @@ Module modPositivePay
                 End If
                 'END - 3812 changes
 
-                If m_rstBanks.Fields("BankHeader").Value And Not m_header_written_sw Then
-                    WriteHeader()
-                End If
-
                 ' Provide for multiple Detail levels
                 Dim rst As ADODB.Recordset
                 rst = Nothing
@@ -325,14 +322,13 @@ Module modPositivePay
                 ' labels.
                 If InStr(1, strText, "Account:", 0) > 0 Then
                     intCurrentPosition = InStr(1, strText, ChrW(9), 0) + 1 ' Tab delimited
-                    ' A line with no second tab makes the length negative, and Mid then raises an
-                    ' error that ends the run.
-                    intLastPosition = InStr(intCurrentPosition, strText, ChrW(9), 0) - 1 ' Tab delamited
+                    ' A number with no tab after it runs to the end of the line.
+                    intLastPosition = InStr(intCurrentPosition, strText & ChrW(9), ChrW(9), 0) - 1 ' Tab delamited
                     m_strAccountNumber = Trim(Mid(strText, intCurrentPosition, intLastPosition - intCurrentPosition + 1))
                 Else
                     If InStr(1, strText, "Bank:", 0) > 0 Then
                         intCurrentPosition = InStr(1, strText, ChrW(9), 0) + 1 ' Tab delimited
-                        intLastPosition = InStr(intCurrentPosition, strText, ChrW(9), 0) - 1 ' Tab delamited
+                        intLastPosition = InStr(intCurrentPosition, strText & ChrW(9), ChrW(9), 0) - 1 ' Tab delamited
                         m_strRoutingNumber = Trim(Mid(strText, intCurrentPosition, intLastPosition - intCurrentPosition + 1))
                         m_strRoutingNumber = Replace(m_strRoutingNumber, "-", "")
                     Else
@@ -351,6 +347,8 @@ Module modPositivePay
             ' Allow the user to cancel the process
             Application.DoEvents()
             If Not m_bProcess Then ' Stop button was pressed
+                stmCheckFile.Close()
+                m_stmOutput.Close()
                 GoTo LeaveReadCheckFile
             End If
 
@@ -372,6 +370,16 @@ Module modPositivePay
 
         'END 05.14.3812
 
+        ' The header is built once every check is read, so that its totals cover the whole file,
+        ' and is put in front of the detail lines.
+        If m_rstBanks.Fields("BankHeader").Value And Not m_header_written_sw Then
+            m_stmOutput.Position = 0
+            strText = m_stmOutput.ReadText(ADODB.StreamReadEnum.adReadAll)
+            m_stmOutput.Position = 0
+            m_stmOutput.SetEOS()
+            WriteHeader()
+            m_stmOutput.WriteText(strText, ADODB.StreamWriteEnum.adWriteChar)
+        End If
 
         'Provide for Header/Detail & trailers
         If CBool(m_rstBanks.Fields("BankTrailer").Value) Then
@@ -389,7 +397,8 @@ LeaveReadCheckFile:
         Exit Sub
 
 ReadCheckFileErr:
-        ' Any error is reported once and the run ends without saving the output.
+        ' Any error is reported once and the run ends without saving the output, as a stopped run.
+        m_bProcess = False
         PPErrMsg(Err.Number, "ReadCheckFile")
         Resume LeaveReadCheckFile
         Resume
@@ -1035,6 +1044,7 @@ LoadDefaultsErr:
             ' with these fields and no rows.
             Call .Open()
             Call .Save(My.Application.Info.DirectoryPath & "\Defaults", ADODB.PersistFormatEnum.adPersistADTG)
+            Call .Close()
         End With
         rst = Nothing
 
@@ -1094,6 +1104,7 @@ CreateDefaultsErr:
 
             .Update()
             .Save(My.Application.Info.DirectoryPath & "\Defaults", ADODB.PersistFormatEnum.adPersistADTG)
+            .Close()
             ' The file is read back so that the globals and bank filters match what was saved. The
             ' result is LoadDefaults' result.
             bReturn = LoadDefaults()
@@ -1262,6 +1273,7 @@ ValidateDefaultsFileContentsErr:
         Next
 
 LeaveFieldExists:
+        rst.Close()
         Exit Function
 
 FieldExistsErr:

@@ -87,6 +87,15 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub ALastFieldWithNoTabAfterItRunsToTheLineEnd()
+        Dim lines() As String = Convert(SetUp("Sample Tab Bank", "", "Account:" & vbTab & "123456789", "Bank:" & vbTab & "021-000-021",
+            Register(3).Replace("CHK" & vbTab & vbTab, "C"), Register(4) & "777" & vbTab & "note"))
+
+        Assert.Equal({String.Join(vbTab, "021000021", "123456789", "1001", "12/01/2026", "123.45", "C", ""),
+                      String.Join(vbTab, "021000021", "123456789", "1002", "12/02/2026", "1,000.00", "CHK", "V"), ""}, lines)
+    End Sub
+
+    <Fact>
     Public Sub ColumnTypesFillCutAndFormatTheValue()
         Dim f As PositivePay.frmMain = SetUp("Sample Tab Bank", "", Register)
         PositivePay.modPositivePay.m_rstBanksDetail = Layout(
@@ -126,10 +135,12 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
-    Public Sub SecondHeaderAndTrailerLinesAreWrittenUnderTheFirst()
+    Public Sub HeaderTotalsCoverEveryCheckAndSecondHeaderAndTrailerLinesAreWrittenUnderTheFirst()
         Dim f As PositivePay.frmMain = SetUp("Sample Comma Bank", "", Register)
         PositivePay.modPositivePay.m_rstBanksHeader = Layout(
             Column(70, "char", 9, ""),
+            Column(71, "char", 3, ""),
+            Column(72, "char", 8, ""),
             Column(60, "char", 9, ""),
             Column(69, "const", 1, "X"),
             Column(81, "char", 3, "", row:=1),
@@ -138,7 +149,7 @@ Public Class ConvertTests
 
         Dim lines() As String = Convert(f)
 
-        Assert.Equal({"123456789", "123456789,X"}, lines.Take(2))
+        Assert.Equal({"123456789,2,1123.45", "123456789,X"}, lines.Take(2))
         Assert.Equal({"2", "1000.00,120226", ""}, lines.Skip(4))
     End Sub
 
@@ -148,6 +159,7 @@ Public Class ConvertTests
 
         Assert.Null(Convert(f))
         Assert.Equal("Error: 13 " & ErrorToString(13), Assert.Single(Messages))
+        Assert.Equal("Conversion cancelled", f._sbPositivePay_Panel1.Text)
     End Sub
 
     <Fact>
