@@ -199,8 +199,9 @@ Module modPositivePay
             End With
 
             ' READLINE is ADO's adReadLine, so ReadText returns one line without its line
-            ' separator.
-            strText = stmCheckFile.ReadText(READLINE) 'Line Separator
+            ' separator. A tab is put at its end, so that a last field with no tab after it still
+            ' ends at a tab.
+            strText = stmCheckFile.ReadText(READLINE) & ChrW(9) 'Line Separator
 
             intTextLen = Len(strText)
 
@@ -220,14 +221,13 @@ Module modPositivePay
             ' one, is checked for the Account, Bank and Company labels.
             If IsNumeric(Microsoft.VisualBasic.Left(strText, 1)) Then
                 ' Bank Detail Processing for level count = 1
-                Do While intCurrentPosition <= intTextLen
+                Do While intCurrentPosition < intTextLen
 
                     ' The field length is the distance from the field start to the next tab. For
                     ' "1001" followed by a tab, the tab is at 5, giving a length of 4, and the
-                    ' next field starts at 6. A last field with no tab after it runs to the end of
-                    ' the line.
-                    intStringLength = InStr(intCurrentPosition, strText & ChrW(9), ChrW(9)) - intLastPosition
-                    intCurrentPosition = InStr(intCurrentPosition, strText & ChrW(9), ChrW(9)) + 1 'chrW(009) Is a Tab
+                    ' next field starts at 6.
+                    intStringLength = InStr(intCurrentPosition, strText, ChrW(9)) - intLastPosition
+                    intCurrentPosition = InStr(intCurrentPosition, strText, ChrW(9)) + 1 'chrW(009) Is a Tab
                     intTabCount = intTabCount + 1
 
                     ' Field n is the text before the nth tab. Field 7 and any field after 8 are
@@ -322,13 +322,12 @@ Module modPositivePay
                 ' labels.
                 If InStr(1, strText, "Account:", 0) > 0 Then
                     intCurrentPosition = InStr(1, strText, ChrW(9), 0) + 1 ' Tab delimited
-                    ' A number with no tab after it runs to the end of the line.
-                    intLastPosition = InStr(intCurrentPosition, strText & ChrW(9), ChrW(9), 0) - 1 ' Tab delamited
+                    intLastPosition = InStr(intCurrentPosition, strText, ChrW(9), 0) - 1 ' Tab delamited
                     m_strAccountNumber = Trim(Mid(strText, intCurrentPosition, intLastPosition - intCurrentPosition + 1))
                 Else
                     If InStr(1, strText, "Bank:", 0) > 0 Then
                         intCurrentPosition = InStr(1, strText, ChrW(9), 0) + 1 ' Tab delimited
-                        intLastPosition = InStr(intCurrentPosition, strText & ChrW(9), ChrW(9), 0) - 1 ' Tab delamited
+                        intLastPosition = InStr(intCurrentPosition, strText, ChrW(9), 0) - 1 ' Tab delamited
                         m_strRoutingNumber = Trim(Mid(strText, intCurrentPosition, intLastPosition - intCurrentPosition + 1))
                         m_strRoutingNumber = Replace(m_strRoutingNumber, "-", "")
                     Else
