@@ -199,9 +199,10 @@ Module modPositivePay
             End With
 
             ' READLINE is ADO's adReadLine, so ReadText returns one line without its line
-            ' separator. A tab is put at its end, so that a last field with no tab after it still
-            ' ends at a tab.
-            strText = stmCheckFile.ReadText(READLINE) & ChrW(9) 'Line Separator
+            ' separator. A line that does not end in a tab gets one, so that a last field with no
+            ' tab after it still ends at a tab.
+            strText = stmCheckFile.ReadText(READLINE) 'Line Separator
+            If Microsoft.VisualBasic.Right(strText, 1) <> ChrW(9) Then strText = strText & ChrW(9)
 
             intTextLen = Len(strText)
 

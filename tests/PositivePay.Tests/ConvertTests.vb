@@ -87,6 +87,14 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub AnEmptyEighthFieldWithItsTabLeavesTheParameterFromSetup()
+        Dim lines() As String = Convert(SetUp("Sample Fixed Bank", "Payroll", Register(1), Register(3) & vbTab, Register(4) & vbTab))
+
+        Assert.EndsWith("Acme Supply                   I2222", lines(1))
+        Assert.EndsWith("Beta, Services                V2222", lines(2))
+    End Sub
+
+    <Fact>
     Public Sub ALastFieldWithNoTabAfterItRunsToTheLineEnd()
         Dim lines() As String = Convert(SetUp("Sample Tab Bank", "", "Account:" & vbTab & "123456789", "Bank:" & vbTab & "021-000-021",
             Register(3).Replace("CHK" & vbTab & vbTab, "C"), Register(4) & "777" & vbTab & "note"))
