@@ -669,7 +669,7 @@ WriteDetailErr:
                     End If
 
 
-                Case 69
+                Case ppHeaderFields.ppRow2Constant
                     sbOutput2.Append(AddField(CStr(m_rstBanksHeader.Fields("ColumnType").Value), CShort(m_rstBanksHeader.Fields("ColumnSize").Value), CStr(m_rstBanksHeader.Fields("ColumnMask").Value), CBool(m_rstBanksHeader.Fields("ColumnNoDecimals").Value), CBool(m_rstBanksHeader.Fields("ColumnNoCommas").Value), "", False))
                     If m_rstBanks.Fields("BankCSV").Value = True Then
                         sbOutput2.Append(",")
