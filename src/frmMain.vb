@@ -591,12 +591,12 @@ ErrHandler:
             fraPositivePay.Text = My.Resources.MainString2
         End If
 
-        txtSourceFolder.Visible = CBool(ShowHide)
-        cmdSourceFolder.Visible = CBool(ShowHide)
-        txtDestinationFolder.Visible = CBool(ShowHide)
-        cmdDestinationFolder.Visible = CBool(ShowHide)
-        cboBank.Visible = CBool(ShowHide)
-        txtOther.Visible = CBool(ShowHide)
+        txtSourceFolder.Visible = ShowHide
+        cmdSourceFolder.Visible = ShowHide
+        txtDestinationFolder.Visible = ShowHide
+        cmdDestinationFolder.Visible = ShowHide
+        cboBank.Visible = ShowHide
+        txtOther.Visible = ShowHide
         lblBankNote.Text = m_strBankNote
         ' The bank note is shown only when a bank is chosen and its note is not empty.
         If m_strBank <> "" And m_strBankNote <> "" Then
@@ -657,8 +657,8 @@ ErrHandler:
 
         End If
 
-        cmdConfigureOK.Visible = CBool(ShowHide)
-        cmdConfigureCancel.Visible = CBool(ShowHide)
+        cmdConfigureOK.Visible = ShowHide
+        cmdConfigureCancel.Visible = ShowHide
 
         ' View is not enabled during setup, because the folders may be changing.
         If Not ShowHide Then
@@ -668,8 +668,8 @@ ErrHandler:
             cmdView.Enabled = False
         End If
 
-        cmdConvert.Visible = CBool(Not ShowHide)
-        cmdQuit.Visible = CBool(Not ShowHide)
+        cmdConvert.Visible = Not ShowHide
+        cmdQuit.Visible = Not ShowHide
 
         Exit Sub
 

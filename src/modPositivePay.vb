@@ -478,7 +478,7 @@ ReadCheckFileErr:
                     End If
 
                 Case ppInputFields.ppCheckType
-                    sbOutput.Append(AddField(CStr(rstBankDetail.Fields("ColumnType").Value), CShort(rstBankDetail.Fields("ColumnSize").Value), CStr(rstBankDetail.Fields("ColumnMask").Value), CBool(rstBankDetail.Fields("ColumnNoDecimals").Value), CBool(rstBankDetail.Fields("ColumnNoCommas").Value), CStr(m_strCheckType), False))
+                    sbOutput.Append(AddField(CStr(rstBankDetail.Fields("ColumnType").Value), CShort(rstBankDetail.Fields("ColumnSize").Value), CStr(rstBankDetail.Fields("ColumnMask").Value), CBool(rstBankDetail.Fields("ColumnNoDecimals").Value), CBool(rstBankDetail.Fields("ColumnNoCommas").Value), m_strCheckType, False))
 
                 Case ppInputFields.ppBankOtherValue
                     sbOutput.Append(AddField(CStr(rstBankDetail.Fields("ColumnType").Value), CShort(rstBankDetail.Fields("ColumnSize").Value), CStr(rstBankDetail.Fields("ColumnMask").Value), CBool(rstBankDetail.Fields("ColumnNoDecimals").Value), CBool(rstBankDetail.Fields("ColumnNoCommas").Value), m_strOtherValue, False))
@@ -608,7 +608,7 @@ WriteDetailErr:
 
                 Case ppHeaderFields.ppAccountNumber 'This record is a constant
 
-                    sbOutput.Append(AddField(CStr(m_rstBanksHeader.Fields("ColumnType").Value), CShort(m_rstBanksHeader.Fields("ColumnSize").Value), CStr(m_rstBanksHeader.Fields("ColumnMask").Value), CBool(m_rstBanksHeader.Fields("ColumnNoDecimals").Value), CBool(m_rstBanksHeader.Fields("ColumnNoCommas").Value), CStr(m_strAccountNumber), False))
+                    sbOutput.Append(AddField(CStr(m_rstBanksHeader.Fields("ColumnType").Value), CShort(m_rstBanksHeader.Fields("ColumnSize").Value), CStr(m_rstBanksHeader.Fields("ColumnMask").Value), CBool(m_rstBanksHeader.Fields("ColumnNoDecimals").Value), CBool(m_rstBanksHeader.Fields("ColumnNoCommas").Value), m_strAccountNumber, False))
                     If m_rstBanks.Fields("BankCSV").Value = True Then
                         sbOutput.Append(",")
                     End If
@@ -655,7 +655,7 @@ WriteDetailErr:
                     End If
 
                 Case 99
-                    sbOutput.Append(AddField(CStr(m_rstBanksHeader.Fields("ColumnType").Value), CShort(m_rstBanksHeader.Fields("ColumnSize").Value), CStr(m_rstBanksHeader.Fields("ColumnMask").Value), CBool(m_rstBanksHeader.Fields("ColumnNoDecimals").Value), CBool(m_rstBanksHeader.Fields("ColumnNoCommas").Value), CStr(m_strTextValue), False))
+                    sbOutput.Append(AddField(CStr(m_rstBanksHeader.Fields("ColumnType").Value), CShort(m_rstBanksHeader.Fields("ColumnSize").Value), CStr(m_rstBanksHeader.Fields("ColumnMask").Value), CBool(m_rstBanksHeader.Fields("ColumnNoDecimals").Value), CBool(m_rstBanksHeader.Fields("ColumnNoCommas").Value), m_strTextValue, False))
                     If m_rstBanks.Fields("BankCSV").Value = True Then
                         sbOutput.Append(",")
                     End If
@@ -749,12 +749,12 @@ WriteHeaderErr:
                 Case ppTrailerFields.ppAccountNumber
 
                     If m_rstBanksHeader.Fields("HdrRowNum").Value = 1 Then
-                        sbOutput.Append(AddField(CStr(m_rstBanksHeader.Fields("ColumnType").Value), CShort(m_rstBanksHeader.Fields("ColumnSize").Value), CStr(m_rstBanksHeader.Fields("ColumnMask").Value), CBool(m_rstBanksHeader.Fields("ColumnNoDecimals").Value), CBool(m_rstBanksHeader.Fields("ColumnNoCommas").Value), CStr(m_strAccountNumber), False))
+                        sbOutput.Append(AddField(CStr(m_rstBanksHeader.Fields("ColumnType").Value), CShort(m_rstBanksHeader.Fields("ColumnSize").Value), CStr(m_rstBanksHeader.Fields("ColumnMask").Value), CBool(m_rstBanksHeader.Fields("ColumnNoDecimals").Value), CBool(m_rstBanksHeader.Fields("ColumnNoCommas").Value), m_strAccountNumber, False))
                         If m_rstBanks.Fields("BankCSV").Value = True Then
                             sbOutput.Append(",")
                         End If
                     Else
-                        sbOutput2.Append(AddField(CStr(m_rstBanksHeader.Fields("ColumnType").Value), CShort(m_rstBanksHeader.Fields("ColumnSize").Value), CStr(m_rstBanksHeader.Fields("ColumnMask").Value), CBool(m_rstBanksHeader.Fields("ColumnNoDecimals").Value), CBool(m_rstBanksHeader.Fields("ColumnNoCommas").Value), CStr(m_strAccountNumber), False))
+                        sbOutput2.Append(AddField(CStr(m_rstBanksHeader.Fields("ColumnType").Value), CShort(m_rstBanksHeader.Fields("ColumnSize").Value), CStr(m_rstBanksHeader.Fields("ColumnMask").Value), CBool(m_rstBanksHeader.Fields("ColumnNoDecimals").Value), CBool(m_rstBanksHeader.Fields("ColumnNoCommas").Value), m_strAccountNumber, False))
                         If m_rstBanks.Fields("BankCSV").Value = True Then
                             sbOutput2.Append(",")
                         End If
