@@ -217,7 +217,6 @@ ErrHandler:
     Private Sub cmdDestinationFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDestinationFile.Click
 
         On Error GoTo ErrHandler
-        Dim s As String
         cdlOpenOpen.FileName = m_strDestinationFile
         cdlOpenSave.FileName = m_strDestinationFile
         cdlOpenOpen.RestoreDirectory = False
@@ -247,10 +246,9 @@ ErrHandler:
 
         If cdlOpenOpen.FileName <> "" Then
 
-            s = cdlOpenOpen.FileName
             ' A file inside the destination folder is stored by name alone, so "C:\Out\pp.txt"
             ' with folder "C:\Out" becomes "pp.txt". A file elsewhere keeps its full path.
-            m_strDestinationFile = Replace(s, m_strDestinationFolder & Path.DirectorySeparatorChar, "")
+            m_strDestinationFile = Replace(cdlOpenOpen.FileName, m_strDestinationFolder & Path.DirectorySeparatorChar, "")
             txtDestinationFile.Text = m_strDestinationFile
 
         End If
@@ -305,7 +303,6 @@ ErrHandler:
     Private Sub cmdSourceFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSourceFile.Click
 
         On Error GoTo ErrHandler
-        Dim s As String
 
         cdlOpenOpen.FileName = m_strSourceFile
         cdlOpenSave.FileName = m_strSourceFile
@@ -322,9 +319,8 @@ ErrHandler:
         cdlOpenSave.FileName = cdlOpenOpen.FileName
         If cdlOpenOpen.FileName <> "" Then
 
-            s = cdlOpenOpen.FileName
             ' The folder prefix is removed in the same way as for the destination file.
-            m_strSourceFile = Replace(s, m_strSourceFolder & Path.DirectorySeparatorChar, "")
+            m_strSourceFile = Replace(cdlOpenOpen.FileName, m_strSourceFolder & Path.DirectorySeparatorChar, "")
             txtSourceFile.Text = m_strSourceFile
 
         End If
